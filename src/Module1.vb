@@ -14,6 +14,7 @@ Module Module1
         Dim mainForm As New Form1
         mainForm.Show()
         mainForm.Activate()
+        Application.Run(mainForm)
         appo = appo
     End Sub
 
