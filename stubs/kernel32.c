@@ -101,29 +101,28 @@ int WritePrivateProfileString(const char *section, const char *key, const char *
         free(data);
         return 0;
     }
-    const char *a, *b, *v, *w;
-    int in_section = 0, done = 0;
+    /* The key's line, which the new one replaces, or else the end of the last line of its
+       section that is not blank, where the new key goes. */
+    const char *from = NULL, *to = NULL, *a, *b, *v, *w;
+    int in_section = 0;
     for (const char *s = data, *e; *s; s = e) {
         e = strchr(s, '\n');
         e = e ? e + 1 : s + strlen(s);
         int kind = parse(s, e, &a, &b, &v, &w);
-        if (kind == 1 && in_section && !done) {
-            fprintf(f, "%s=%s\n", key, value);
-            done = 1;
-        }
         if (kind == 1) in_section = same(a, b, section);
-        if (kind == 2 && in_section && !done && same(a, b, key)) {
-            fprintf(f, "%s=%s\n", key, value);
-            done = 1;
-        } else {
-            fwrite(s, 1, e - s, f);
+        if (kind == 2 && in_section && same(a, b, key)) {
+            from = s, to = e;
+            break;
         }
+        if (in_section && strspn(s, " \t\r\n") < (size_t)(e - s)) from = to = e;
     }
-    if (!done) {
-        if (len && data[len - 1] != '\n') fputc('\n', f);
-        if (!in_section) fprintf(f, "[%s]\n", section);
-        fprintf(f, "%s=%s\n", key, value);
-    }
+    int found = from != NULL;
+    if (!found) from = to = data + len;
+    fwrite(data, 1, from - data, f);
+    if (from > data && from[-1] != '\n') fputc('\n', f);
+    if (!found) fprintf(f, "[%s]\n", section);
+    fprintf(f, "%s=%s\n", key, value);
+    fwrite(to, 1, data + len - to, f);
     free(data);
     return fclose(f) == 0;
 }
