@@ -42,6 +42,17 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Fact>
+    Sub MainKeepsTheFormOpenUntilItIsClosed()
+        Dim main As New Threading.Thread(AddressOf Module1.Main)
+        main.SetApartmentState(Threading.ApartmentState.STA)
+        main.Start()
+        Assert.False(main.Join(3000))
+        Dim form = Application.OpenForms.OfType(Of Form1)().Single()
+        form.Invoke(Sub() form.Close())
+        Assert.True(main.Join(10000))
+    End Sub
+
     <Theory>
     <InlineData("Button2", "635", True, True, False)>
     <InlineData("Button1", "949", True, True, True)>
