@@ -15,7 +15,6 @@ Module Module1
         mainForm.Show()
         mainForm.Activate()
         Application.Run(mainForm)
-        appo = appo
     End Sub
 
     'DESCRIZIONE:               Legge il valore di una chiave da un file INI se esiste,
