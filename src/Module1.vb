@@ -133,6 +133,6 @@ Module Module1
             End If
             Throw New Exception(message)
         End If
-        Return CBool(IIf(lRet = 0, False, True))
+        Return lRet <> 0
     End Function
 End Module
